@@ -41,8 +41,8 @@ Public Class Main
         Me.FREQ.Items.Add("1800")
         Me.FREQ.Items.Add("3600")
 
-        ' Assigning Text raises FREQ_TextChanged, which sets the timer interval from the saved
-        ' value.
+        ' Assigning Text selects the saved value, and FREQ_SelectedIndexChanged (FREQ_TextChanged
+        ' on Windows) sets the timer interval from it.
         Me.FREQ.Text = RegLoad("freq", "10")
 
         Me.TOPAPPS.Items.Add("No Application Details")
@@ -798,7 +798,7 @@ Public Class Main
     End Sub
 
     Private Sub FREQ_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FREQ.SelectedIndexChanged
-
+        UpdateLogFrequency()
     End Sub
 
     Private Sub FREQ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FREQ.TextChanged
