@@ -11,7 +11,9 @@ Public Class MainFormFixture
 
     Public Sub New()
         For Each name In {"basedir", "freq"}
-            settings(name) = GetSetting(APP_NAME, "Settings", name, Nothing)
+            ' GetSetting answers "" for a missing setting when the default is Nothing.
+            Dim saved = GetSetting(APP_NAME, "Settings", name, vbNullChar)
+            settings(name) = If(saved = vbNullChar, Nothing, saved)
         Next
         Dim ready As New ManualResetEvent(False)
         Dim ui As New Thread(Sub()
