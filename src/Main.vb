@@ -243,7 +243,6 @@ Public Class Main
         Me.NotifyIcon1.BalloonTipText = "Minimized to Tray"
         Me.NotifyIcon1.ShowBalloonTip(1000)
         Me.Hide()
-        Me.ShowInTaskbar = False
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -254,7 +253,6 @@ Public Class Main
 
 
     Private Sub NotifyIcon1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotifyIcon1.DoubleClick
-        Me.ShowInTaskbar = True
         Me.Show()
         Me.WindowState = FormWindowState.Normal
         Me.NotifyIcon1.Visible = False

@@ -235,12 +235,16 @@ Public Class JobTests
     <Fact>
     Public Sub SendToTray_HidesWindowAndTrayDoubleClickBringsItBack()
         fx.OnUi(Sub()
+                    Dim started = F.LOGSTARTTIME
                     Raise(F.RESULTS, "OnDoubleClick", EventArgs.Empty)
                     Assert.False(F.Visible)
                     Assert.True(F.NotifyIcon1.Visible)
                     GetType(Main).GetMethod("NotifyIcon1_DoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F, {F.NotifyIcon1, EventArgs.Empty})
+                    Application.DoEvents()
                     Assert.True(F.Visible)
                     Assert.False(F.NotifyIcon1.Visible)
+                    Assert.Equal(12, F.FREQ.Items.Count)
+                    Assert.Equal(started, F.LOGSTARTTIME)
                 End Sub)
     End Sub
 
