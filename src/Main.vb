@@ -389,7 +389,7 @@ Public Class Main
 
             Dim filename As String = pr.MainModule.FileName
 
-            pvalue = pr.WorkingSet.ToString
+            pvalue = pr.WorkingSet64.ToString
             pMB = pvalue / 1024 / 1024
             pToClosed = availableBytes - pvalue
 
