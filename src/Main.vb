@@ -382,12 +382,15 @@ Public Class Main
 
         For Each pr As Process In procs
             pid = pr.Id
+            ' A process that can't be read (or has ended) keeps no earlier process's name or path.
+            pname = ""
             pname = pr.ProcessName
 
             ' Process id 0 is skipped.
             If pid = 0 Then Continue For
 
-            Dim filename As String = pr.MainModule.FileName
+            Dim filename As String = ""
+            filename = pr.MainModule.FileName
 
             pvalue = pr.WorkingSet64.ToString
             pMB = pvalue / 1024 / 1024

@@ -68,6 +68,25 @@ Public Class JobTests
                     Dim me_ = Process.GetCurrentProcess()
                     Assert.Contains(rows, Function(r) r(2) = me_.ProcessName And r(3) = me_.MainModule.FileName)
                 End Sub)
+        ' A process that ends while the list is being refreshed takes no other process's name or path.
+        ' It is ended once M is cleared; the 49 sleepers started before it are read first.
+        Dim sleepers = Enumerable.Range(0, 50).Select(Function(k) Process.Start("sleep", "30")).ToList()
+        Dim ending = sleepers.Last()
+        Dim sleepPath = ending.MainModule.FileName
+        Try
+            Dim before = F.M.Items.Count
+            Dim refresh = F.BeginInvoke(New Action(AddressOf F.RunLog))
+            Threading.SpinWait.SpinUntil(Function() F.M.Items.Count < before, 5000)
+            ending.Kill()
+            ending.WaitForExit()
+            F.EndInvoke(refresh)
+            fx.OnUi(Sub()
+                        Dim rows = F.M.Items.Cast(Of String)().Select(Function(r) r.Split(">"c))
+                        Assert.DoesNotContain(rows, Function(r) r(1) = "0.00 MB" And (r(2) = "sleep" Or r(3) = sleepPath))
+                    End Sub)
+        Finally
+            sleepers.ForEach(Sub(p) If Not p.HasExited Then p.Kill())
+        End Try
     End Sub
 
     <Fact>
