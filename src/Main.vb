@@ -852,11 +852,11 @@ Public Class Main
     Private Sub P_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles P.Paint
         On Error Resume Next
 
-        Dim fontx As New Font("Verdana", 8, FontStyle.Regular)
-        Dim fonta As New Font("Verdana", 8, FontStyle.Bold)
+        ' Made once and kept, not on every repaint.
+        Static fontx As New Font("Verdana", 8, FontStyle.Regular)
+        Static fonta As New Font("Verdana", 8, FontStyle.Bold)
 
-        Dim b As Brush
-        b = New SolidBrush(Color.FromArgb(220, 220, 220))
+        Static b As Brush = New SolidBrush(Color.FromArgb(220, 220, 220))
 
         Dim i As Integer = 0
 
