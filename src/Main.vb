@@ -403,6 +403,7 @@ Public Class Main
             ' key has the same number of digits, because a text sort compares character by
             ' character.
             M.Items.Add(pToClosed & ">" & FormatNumber(pMB, 2) & " MB" & ">" & pname & ">" & filename)
+            pr.Dispose()
 
         Next
 
