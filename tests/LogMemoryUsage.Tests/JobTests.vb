@@ -68,6 +68,20 @@ Public Class JobTests
                     Dim me_ = Process.GetCurrentProcess()
                     Assert.Contains(rows, Function(r) r(2) = me_.ProcessName And r(3) = me_.MainModule.FileName)
                 End Sub)
+        ' A process over 2 GB shows its real size, first in the list.
+        Dim held = {New Byte(1100 * 1024 * 1024) {}, New Byte(1100 * 1024 * 1024) {}}
+        For Each block In held
+            For k = 0 To block.Length - 1 Step 4096
+                block(k) = 1
+            Next
+        Next
+        fx.OnUi(Sub()
+                    F.RunLog()
+                    Dim first = F.M.Items(0).ToString().Split(">"c)
+                    Assert.Equal(Process.GetCurrentProcess().ProcessName, first(2))
+                    Assert.InRange(CDbl(first(1).Replace("MB", "")), 2200, 100000)
+                End Sub)
+        GC.KeepAlive(held)
         ' A process that ends while the list is being refreshed takes no other process's name or path.
         ' It is ended once M is cleared; the 49 sleepers started before it are read first.
         Dim sleepers = Enumerable.Range(0, 50).Select(Function(k) Process.Start("sleep", "30")).ToList()
