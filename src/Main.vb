@@ -133,7 +133,7 @@ Public Class Main
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ORDERBUTTON.Click
+    Private Sub ORDERBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ORDERBUTTON.Click
 
         OPEN_ORDERING_URL()
 
@@ -163,8 +163,7 @@ Public Class Main
     End Sub
 
     Private Sub RESULTS_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RESULTS.DoubleClick
-        ' Button1 is "Send to Tray" (handled by Button1_Click_1). The ORDERBUTTON handler is the
-        ' one named Button1_Click.
+        ' Button1 is "Send to Tray".
         Me.Button1.PerformClick()
     End Sub
 
@@ -245,7 +244,7 @@ Public Class Main
         Me.Hide()
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         SendToTray()
     End Sub
@@ -717,7 +716,7 @@ Public Class Main
         SaveTextToFile(t, Me.chkFile1, "", False, False)
 
     End Sub
-    Private Sub chkLogOpening_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLogUsageMB.CheckedChanged
+    Private Sub chkLogUsageMB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLogUsageMB.CheckedChanged
 
     End Sub
 
@@ -942,7 +941,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLogUsagePercentage.CheckedChanged
+    Private Sub chkLogUsagePercentage_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLogUsagePercentage.CheckedChanged
 
     End Sub
 End Class
