@@ -362,19 +362,16 @@ Public Class Main
         End If
 
         Dim procs() As Process = Process.GetProcesses()
-        Dim count As Integer = 0
-
-        Dim startT As String = Seconds_Counter()
 
         Dim pid As Integer
         Dim pname As String
 
         Dim pvalue As Double
         Dim pMB As Double
-        Dim pToClosed As Double
+        Dim sortKey As Double
 
 
-        Dim availableBytes As Double = 99999999999999
+        Dim sortKeyBase As Double = 99999999999999
 
         M.Items.Clear()
 
@@ -391,9 +388,9 @@ Public Class Main
             Dim filename As String = ""
             filename = pr.MainModule.FileName
 
-            pvalue = pr.WorkingSet64.ToString
+            pvalue = pr.WorkingSet64
             pMB = pvalue / 1024 / 1024
-            pToClosed = availableBytes - pvalue
+            sortKey = sortKeyBase - pvalue
 
 
             ' Each row is "key>MB>name>path". M is sorted as text, and the key is a fixed large
@@ -401,7 +398,7 @@ Public Class Main
             ' example, 99999999999999 - 524288000 = 99999475711999. This only holds while every
             ' key has the same number of digits, because a text sort compares character by
             ' character.
-            M.Items.Add(pToClosed & ">" & FormatNumber(pMB, 2) & " MB" & ">" & pname & ">" & filename)
+            M.Items.Add(sortKey & ">" & FormatNumber(pMB, 2) & " MB" & ">" & pname & ">" & filename)
             pr.Dispose()
 
         Next
