@@ -218,10 +218,9 @@ Public Class Main
 
         Dim pad As Integer = 2
         Dim bgBrush As Brush
-        Dim ctl As Object = P
-        bgBrush = New SolidBrush(ctl.backcolor)
+        bgBrush = New SolidBrush(P.BackColor)
         ' Paints a 2-pixel border around P in P's own back colour on the form surface.
-        e.Graphics.FillRectangle(bgBrush, ctl.left - pad, ctl.top - pad, ctl.clientRectangle.width + pad * 2, ctl.clientRectangle.height + pad * 2)
+        e.Graphics.FillRectangle(bgBrush, P.Left - pad, P.Top - pad, P.ClientRectangle.Width + pad * 2, P.ClientRectangle.Height + pad * 2)
 
     End Sub
 
