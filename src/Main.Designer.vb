@@ -36,7 +36,7 @@ Partial Class Main
         Me.lblShortDesc = New System.Windows.Forms.Label()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.Button2 = New System.Windows.Forms.Button()
-        Me.cpuLabel = New System.Windows.Forms.Label()
+        Me.lblNewLogFiles = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Label10 = New System.Windows.Forms.Label()
@@ -205,15 +205,15 @@ Partial Class Main
         Me.Button2.Text = "Start Logging"
         Me.Button2.UseVisualStyleBackColor = True
         '
-        'cpuLabel
+        'lblNewLogFiles
         '
-        Me.cpuLabel.AutoSize = True
-        Me.cpuLabel.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cpuLabel.Location = New System.Drawing.Point(148, 19)
-        Me.cpuLabel.Name = "cpuLabel"
-        Me.cpuLabel.Size = New System.Drawing.Size(107, 16)
-        Me.cpuLabel.TabIndex = 15
-        Me.cpuLabel.Text = "New Log Files"
+        Me.lblNewLogFiles.AutoSize = True
+        Me.lblNewLogFiles.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNewLogFiles.Location = New System.Drawing.Point(148, 19)
+        Me.lblNewLogFiles.Name = "lblNewLogFiles"
+        Me.lblNewLogFiles.Size = New System.Drawing.Size(107, 16)
+        Me.lblNewLogFiles.TabIndex = 15
+        Me.lblNewLogFiles.Text = "New Log Files"
         '
         'Button1
         '
@@ -286,7 +286,7 @@ Partial Class Main
         Me.Panel4.Controls.Add(Me.Panel2)
         Me.Panel4.Controls.Add(Me.rCSV)
         Me.Panel4.Controls.Add(Me.rTXT)
-        Me.Panel4.Controls.Add(Me.cpuLabel)
+        Me.Panel4.Controls.Add(Me.lblNewLogFiles)
         Me.Panel4.Controls.Add(Me.Label4)
         Me.Panel4.Location = New System.Drawing.Point(533, 230)
         Me.Panel4.Name = "Panel4"
@@ -789,7 +789,7 @@ Partial Class Main
     Friend WithEvents lblShortDesc As System.Windows.Forms.Label
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents cpuLabel As System.Windows.Forms.Label
+    Friend WithEvents lblNewLogFiles As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Label10 As System.Windows.Forms.Label
