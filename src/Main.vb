@@ -86,7 +86,7 @@ Public Class Main
 
         Dim s As String = ""
         Dim t As String = GetFileContents(Me.chkFile1, s)
-        Dim sii As String = ""
+        Dim entry As String = ""
         Dim f() As String
         ' Entries are stored joined by this separator with a trailing separator. Empty pieces are
         ' skipped on load, and an entry containing the separator text would load back as several
@@ -96,9 +96,9 @@ Public Class Main
         Dim i As Integer = 0
 
         For i = 0 To UBound(f)
-            sii = f(i)
-            If Len(sii) <= 0 Then Continue For
-            R.Items.Add(sii)
+            entry = f(i)
+            If Len(entry) <= 0 Then Continue For
+            R.Items.Add(entry)
         Next
 
 
@@ -111,16 +111,16 @@ Public Class Main
 
         Dim s As String = ""
         Dim t As String = GetFileContents(Me.chkFile2, s)
-        Dim sii As String = ""
+        Dim entry As String = ""
         Dim f() As String
         f = Split(t, "<<<###>>>")
 
         Dim i As Integer = 0
 
         For i = 0 To UBound(f)
-            sii = f(i)
-            If Len(sii) <= 0 Then Continue For
-            R2.Items.Add(sii)
+            entry = f(i)
+            If Len(entry) <= 0 Then Continue For
+            R2.Items.Add(entry)
         Next
 
 
@@ -296,11 +296,11 @@ Public Class Main
 
     Function PercentageAvailable() As String
 
-        Dim i As String
-        i = ((My.Computer.Info.AvailablePhysicalMemory) / (My.Computer.Info.TotalPhysicalMemory)).ToString("p")
+        Dim s As String
+        s = ((My.Computer.Info.AvailablePhysicalMemory) / (My.Computer.Info.TotalPhysicalMemory)).ToString("p")
         ' The "p" format may insert a space before the sign, e.g. "25.00 %". Removing spaces gives
         ' "25.00%".
-        Return ReplaceAnyCase(i, " ", "")
+        Return ReplaceAnyCase(s, " ", "")
 
     End Function
 
@@ -719,10 +719,10 @@ Public Class Main
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
-        DeleteSelected2()
+        DeleteSelected1()
 
     End Sub
-    Sub DeleteSelected2()
+    Sub DeleteSelected1()
         On Error Resume Next
         Dim s As String = Trim(Get_Part(R.Text, "<>", 1))
         ' With nothing selected, R.Text is empty and nothing is removed.
@@ -781,10 +781,10 @@ Public Class Main
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        DeleteSelected3()
+        DeleteSelected2()
 
     End Sub
-    Sub DeleteSelected3()
+    Sub DeleteSelected2()
         On Error Resume Next
         Dim s As String = Trim(Get_Part(R2.Text, "<>", 1))
         If Trim(s) = "" Then Exit Sub
