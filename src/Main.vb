@@ -870,7 +870,7 @@ Public Class Main
 
         ' Drawing starts at the scroll position. q counts every row, including skipped ones, so
         ' the number shown is the row's position in the full list.
-        Dim n As Integer = 0 + Me.VS.Value
+        Dim n As Integer = Me.VS.Value
         Dim q As Integer = 0
 
         Dim MOUSE_OVER As Boolean = False
